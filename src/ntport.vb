@@ -43,7 +43,7 @@ Friend Module NTPort
     ''' <param name="pv_username">Name des Nutzers</param>
     ''' <param name="pv_key">Lizenzschlüssel</param>
     ''' <remarks></remarks>
-    Friend Declare Sub LicenseInfo Lib "ntport.dll" (ByRef pv_username As String, ByVal pv_key As Integer)
+    Friend Declare Sub LicenseInfo Lib "ntport.dll" (ByVal pv_username As String, ByVal pv_key As Integer)
 
     ''' <summary>
     ''' Gibt 0 zurück, wenn alles gut ging.
@@ -66,7 +66,7 @@ Friend Module NTPort
             Dim lv_fehler As String = Space(1000)
 
             ' Goes through the private alias of the native GetLastState, which receives the
-            ' buffer ByRef.
+            ' buffer ByVal as a writable char* that is copied back.
             lv_ergebnis = getLastStatePrivate(lv_fehler)
 
             ' Any nonzero result counts as an error, because VB converts the Integer to True.
@@ -101,7 +101,7 @@ Friend Module NTPort
     ''' <param name="pr_fehlermeldung"></param>
     ''' <returns></returns>
     ''' <remarks>Gibts bei ntport und bei fastio</remarks>
-    Private Declare Function getLastStatePrivate Lib "ntport.dll" Alias "GetLastState" (ByRef pr_fehlermeldung As String) As Integer
+    Private Declare Function getLastStatePrivate Lib "ntport.dll" Alias "GetLastState" (ByVal pr_fehlermeldung As String) As Integer
 
 
 End Module
