@@ -77,18 +77,23 @@ static char *leseEingangsWert(const char *name, char *zeile, size_t groesse)
     return gefunden;
 }
 
+/* Liest die Zeilen E1= ... E16= der Eingangsdatei in einem Durchgang in die Eingangskette. */
 static void ladeEingaenge(void)
 {
-    char zeile[256], name[8];
-    for (int e = 1; e <= 16; e++) {
-        /* E8..E1 stehen an 0..7, E16..E9 an 8..15 */
-        int index = (e <= 8) ? 8 - e : 24 - e;
-        const char *wert;
-        snprintf(name, sizeof name, "E%d", e);
-        wert = leseEingangsWert(name, zeile, sizeof zeile);
-        eingangsKette[index] = (wert != NULL && atoi(wert) == 1);
-    }
+    const char *pfad = getenv("FT_SIMULATION_EINGAENGE");
+    FILE *datei = pfad ? fopen(pfad, "r") : NULL;
+    char zeile[256];
+    memset(eingangsKette, 0, sizeof eingangsKette);
     eingangsPosition = 0;
+    if (datei == NULL) return;
+    while (fgets(zeile, sizeof zeile, datei) != NULL) {
+        char *ende;
+        long e = (zeile[0] == 'E') ? strtol(zeile + 1, &ende, 10) : 0;
+        if (e < 1 || e > 16 || *ende != '=') continue;
+        /* E8..E1 stehen an 0..7, E16..E9 an 8..15 */
+        eingangsKette[(e <= 8) ? 8 - e : 24 - e] = (atoi(ende + 1) == 1);
+    }
+    fclose(datei);
 }
 
 /* Nimmt aus der Liste "812,790,805" den Wert der n-ten Messung (reihum). */
