@@ -524,7 +524,7 @@ Public Module FTInterfaces
 
             ' If another thread or process holds the mutex, the read fails at once and the module
             ' must be re-initialised.
-            If Not m_mutexFTInterfaces.WaitOne(0, False) Then
+            If Not belegeMutexFTInterfaces() Then
                 m_interfacesSindInitialisiert = False
                 Throw New FTToolboxException("Ein anderes Programm verwendet bereits das angeschlossene fischertechnik Interface bzw. die angeschlossenen fischertechnik Interfaces!")
             End If
@@ -625,7 +625,7 @@ Public Module FTInterfaces
                                 "Ungültiger Wert: <" & pv_anzahlMessungen.ToString() & ">")
             End If
 
-            If Not m_mutexFTInterfaces.WaitOne(0, False) Then
+            If Not belegeMutexFTInterfaces() Then
                 m_interfacesSindInitialisiert = False
                 Throw New FTToolboxException("Ein anderes Programm verwendet bereits das angeschlossene fischertechnik Interface bzw. die angeschlossenen fischertechnik Interfaces!")
             End If
@@ -739,6 +739,20 @@ Public Module FTInterfaces
     End Sub
 
 
+    ''' <summary>
+    ''' WaitOne(0) ohne Warten. Endete ein anderer Prozess, während er den Mutex hielt, wirft
+    ''' WaitOne eine AbandonedMutexException, übergibt den Mutex aber trotzdem: er gilt als belegt
+    ''' und wird wie sonst im Finally freigegeben.
+    ''' </summary>
+    Private Function belegeMutexFTInterfaces() As Boolean
+        Try
+            Return m_mutexFTInterfaces.WaitOne(0, False)
+        Catch abEx As System.Threading.AbandonedMutexException
+            Return True
+        End Try
+    End Function
+
+
     Private Sub schreibeMotorAusgaenge()
         Try
             If Not m_interfacesSindInitialisiert Then
@@ -747,7 +761,7 @@ Public Module FTInterfaces
             End If
 
             ' Same rule as for reading: a busy mutex fails immediately and clears the flag.
-            If Not m_mutexFTInterfaces.WaitOne(0, False) Then
+            If Not belegeMutexFTInterfaces() Then
                 m_interfacesSindInitialisiert = False
                 Throw New FTToolboxException("Ein anderes Programm verwendet bereits das angeschlossene fischertechnik Interface bzw. die angeschlossenen fischertechnik Interfaces!")
             End If

@@ -59,7 +59,7 @@ Imports System.Windows.Forms
         ' title.
         MsgBox("Um die FTToolbox nutzen zu können, müssen Sie nach der Installation der FTToolbox einen Neustart des " & _
                "Computers durchführen!", _
-               MsgBoxStyle.Critical Or MsgBoxStyle.Question Or MsgBoxStyle.SystemModal, _
+               MsgBoxStyle.Critical Or MsgBoxStyle.SystemModal, _
                My.Application.Info.Title)
     End Sub
 End Class
