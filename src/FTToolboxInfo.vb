@@ -18,19 +18,17 @@ Public Module FTToolboxInfo
     Public Function VersionHauptNr() As Integer
 
         Try
-            Dim pLa_lib_das_myAssembly As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly()
+            Return System.Reflection.Assembly.GetExecutingAssembly().GetName().Version.Major
 
-            Return pLa_lib_das_myAssembly.GetName().Version.Major
-
-        Catch pa_ftt_e As FTToolboxException
+        Catch tbEx As FTToolboxException
             ' A toolbox exception passes through unchanged so it is never wrapped twice.
             Throw
-        Catch pa_ne_e As Exception
+        Catch allEx As Exception
             ' Any other exception becomes an FTToolboxException naming this method, so callers
             ' need to catch only one type.
             Throw New FTToolboxException("Allgemeiner Fehler in <" & _
                                          MethodenName() & ">: " & vbCrLf & _
-                                         pa_ne_e.Message, pa_ne_e)
+                                         allEx.Message, allEx)
         End Try
     End Function
 
@@ -42,16 +40,14 @@ Public Module FTToolboxInfo
     Public Function VersionNebenNr() As Integer
 
         Try
-            Dim pLa_lib_das_myAssembly As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly()
+            Return System.Reflection.Assembly.GetExecutingAssembly().GetName().Version.Minor
 
-            Return pLa_lib_das_myAssembly.GetName().Version.Minor
-
-        Catch pa_ftt_e As FTToolboxException
+        Catch tbEx As FTToolboxException
             Throw
-        Catch pa_ne_e As Exception
+        Catch allEx As Exception
             Throw New FTToolboxException("Allgemeiner Fehler in <" & _
                                          MethodenName() & ">: " & vbCrLf & _
-                                         pa_ne_e.Message, pa_ne_e)
+                                         allEx.Message, allEx)
         End Try
     End Function
 End Module

@@ -83,15 +83,15 @@ Friend Module NTPort
             pr_fehlermeldung = lv_fehler
             ' The raw driver code is returned unchanged; zero means no message was kept.
             Return lv_ergebnis
-        Catch pa_ftt_e As FTToolboxException
+        Catch tbEx As FTToolboxException
             ' Rethrow keeps an existing toolbox exception from being wrapped again.
             Throw
-        Catch pa_ne_e As Exception
+        Catch allEx As Exception
             ' Other failures, for example a DllNotFoundException when ntport.dll cannot be
             ' loaded, become an FTToolboxException naming this method.
             Throw New FTToolboxException("Allgemeiner Fehler in <" & _
                                          MethodenName() & ">: " & vbCrLf & _
-                                         pa_ne_e.Message, pa_ne_e)
+                                         allEx.Message, allEx)
         End Try
     End Function
 
