@@ -130,10 +130,10 @@ Public Module FTInterfaces
             ' either can signal a missing port.
             m_basisPortAdresseFuerFTLPT = NTPort.GetLPTPortAddress(m_lptAnschlussNr)
 
-            Dim schnittStelleNeu As String = ""
-            Dim ergebnis As Integer = NTPort.GetLastState(schnittStelleNeu)
+            Dim fehlerMeldung As String = ""
+            Dim ergebnis As Integer = NTPort.GetLastState(fehlerMeldung)
 
-            If ergebnis <> 0 Or _
+            If ergebnis <> NTPort.ERROR_NONE Or _
                m_basisPortAdresseFuerFTLPT <= 0 Then
                 Throw New FTToolboxException("Es konnte keine parallele Schnittstelle LPT" & m_lptAnschlussNr.ToString.Trim & " gefunden werden!")
             End If
@@ -833,14 +833,14 @@ Public Module FTInterfaces
             ' Writes go to the base address of the port.
             NTPort.Outp( m_basisPortAdresseFuerFTLPT, pv_byte )
 
-            Dim schnittStelleNeu As String = ""
-            Dim ergebnis As Integer = NTPort.GetLastState(schnittStelleNeu)
+            Dim fehlerMeldung As String = ""
+            Dim ergebnis As Integer = NTPort.GetLastState(fehlerMeldung)
 
-            If ergebnis <> 0 Then
+            If ergebnis <> NTPort.ERROR_NONE Then
                 m_interfacesSindInitialisiert = False
                 Throw New FTToolboxException("NTPort.Outp liefert einen Fehler! " & vbCrLf & _
                                              "Fehlernummer: <" & ergebnis.ToString() & ">" & vbCrLf & _
-                                             "Fehlerbeschreibung: " & vbCrLf & schnittStelleNeu)
+                                             "Fehlerbeschreibung: " & vbCrLf & fehlerMeldung)
             End If
 
         Catch tbEx As FTToolboxException
@@ -862,16 +862,16 @@ Public Module FTInterfaces
 
             ' Input comes from the register at base address plus 1. Mod 256 keeps only the low
             ' byte, so CByte cannot overflow.
-            Dim dataCountIn As Byte = CByte(CUShort(NTPort.Inp(CUShort(m_basisPortAdresseFuerFTLPT + 1)) Mod 256UI))
+            Dim dataCountIn As Byte = CByte(NTPort.Inp(CUShort(m_basisPortAdresseFuerFTLPT + 1)) Mod 256UI)
 
-            Dim schnittStelleNeu As String = ""
-            Dim ergebnis As Integer = NTPort.GetLastState(schnittStelleNeu)
+            Dim fehlerMeldung As String = ""
+            Dim ergebnis As Integer = NTPort.GetLastState(fehlerMeldung)
 
-            If ergebnis <> 0 Then
+            If ergebnis <> NTPort.ERROR_NONE Then
                 m_interfacesSindInitialisiert = False
                 Throw New FTToolboxException("NTPort.Inp liefert einen Fehler! " & vbCrLf & _
                                              "Fehlernummer: <" & ergebnis.ToString() & ">" & vbCrLf & _
-                                             "Fehlerbeschreibung: " & vbCrLf & schnittStelleNeu)
+                                             "Fehlerbeschreibung: " & vbCrLf & fehlerMeldung)
             End If
 
             ' Only bit 7 (DataCountIn) is evaluated; all other status bits are ignored.
