@@ -26,7 +26,7 @@ Friend Module Nuetzlich
     ''' <param name="pv_mikrosekunden">Schläft solange <paramref name="pv_mikrosekunden"/> ist.</param>
     ''' <remarks></remarks>
     Public Sub SleepMikroSek(ByVal pv_mikrosekunden As Integer)
-        Dim endTime As Boolean
+        Dim zeitErreicht As Boolean
         ' Zero or negative durations return at once without starting a timer.
         If (pv_mikrosekunden <= 0) Then
             Exit Sub
@@ -36,8 +36,8 @@ Friend Module Nuetzlich
                 ' Converts ticks to whole microseconds; with a Frequency of 10,000,000, 25
                 ' ticks give 2. The loop spins and keeps the CPU busy until the time is
                 ' reached.
-                endTime = (.ElapsedTicks * 1000000) \ Stopwatch.Frequency >= pv_mikrosekunden
-            Loop While Not endTime
+                zeitErreicht = (.ElapsedTicks * 1000000) \ Stopwatch.Frequency >= pv_mikrosekunden
+            Loop While Not zeitErreicht
             .Reset()
         End With
     End Sub
